@@ -1194,7 +1194,7 @@ Public Class Form1
 
     End Sub
 
-    Private Function ChangeNum(ByVal strString As String) As Double
+    Friend Shared Function ChangeNum(ByVal strString As String) As Double
         Dim strReplase1 As String
         ' Commas, "+", "/" and "*" are stripped before Val: "1,200" gives 1200 and "+100" gives
         ' 100. Val stops at the first other character, so "600mm" gives 600.

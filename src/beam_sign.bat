@@ -1,0 +1,5 @@
+REM #jww
+REM #cd
+REM #h1
+REM #e
+beam_sign.exe
