@@ -1060,7 +1060,7 @@ Public Class Form1
         TextBox8.Text = strCenter & "(" & strLeft & TextBox2.Text & ")"
     End Sub
 
-    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox7.KeyPress, TextBox5.KeyPress, TextBox4.KeyPress, TextBox12.KeyPress, TextBox13.KeyPress, TextBox11.KeyPress, TextBox10.KeyPress, TextBox9.KeyPress, TextBox8.KeyPress, TextBox6.KeyPress, TextBox3.KeyPress, TextBox1.KeyPress
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox7.KeyPress, TextBox5.KeyPress, TextBox4.KeyPress, TextBox12.KeyPress, TextBox13.KeyPress, TextBox11.KeyPress, TextBox10.KeyPress, TextBox9.KeyPress, TextBox8.KeyPress, TextBox6.KeyPress, TextBox3.KeyPress
 
         ' And binds tighter than Or. Blocked keys are space through ",", "/" and everything above
         ' "9". Digits, "-", "." and control keys such as Backspace pass. Only typed keys are

@@ -14,6 +14,11 @@ Public Class KeyTests
                 onKeyPress.Invoke(f.TextBox6, {e})
                 Assert.True(e.Handled, "took " & chrKey)
             Next
+            For Each chrKey As Char In "FG"
+                Dim e As New KeyPressEventArgs(chrKey)
+                onKeyPress.Invoke(f.TextBox1, {e})
+                Assert.False(e.Handled, "name refused " & chrKey)
+            Next
         End Using
     End Sub
 End Class
