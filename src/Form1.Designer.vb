@@ -268,7 +268,7 @@ Partial Class Form1
         '
         Me.TextBox13.ImeMode = System.Windows.Forms.ImeMode.Disable
         Me.TextBox13.Location = New System.Drawing.Point(363, 201)
-        Me.TextBox13.MaxLength = 2
+        Me.TextBox13.MaxLength = 4
         Me.TextBox13.Name = "TextBox13"
         Me.TextBox13.Size = New System.Drawing.Size(58, 19)
         Me.TextBox13.TabIndex = 30

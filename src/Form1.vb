@@ -163,10 +163,13 @@ Public Class Form1
                                     If blnMsWrite Then
                                         strMojiType = VBStrings.Mid(strReadBuf, 3, 1)
                                     Else
-                                        strHcw(0) = cn0(0)
-                                        strHch(0) = cn0(1)
-                                        strHcd(0) = cn0(2)
-                                        strHcc(0) = cn0(3)
+                                        ' A three-character line is "cn0" alone: its split has no sizes.
+                                        If UBound(cn0) >= 3 Then
+                                            strHcw(0) = cn0(0)
+                                            strHch(0) = cn0(1)
+                                            strHcd(0) = cn0(2)
+                                            strHcc(0) = cn0(3)
+                                        End If
                                         strDefMojiType = VBStrings.Mid(strReadBuf, 3, 1)
                                     End If
                                 Else
@@ -567,8 +570,10 @@ Public Class Form1
             Windows.Forms.MessageBox.Show("基礎データファイル 【 StructureTrance.dat 】 がありません。" & vbCrLf & vbCrLf & _
                                           "基礎データの連携が出来ません。", _
                                           Me.Text, MessageBoxButtons.OK)
+            Return (False)
         Catch ex As Exception
             Windows.Forms.MessageBox.Show(ex.Message, Me.Text)
+            Return (False)
         Finally
             FileClose()
         End Try
@@ -593,9 +598,9 @@ Public Class Form1
         If Val(TextBox4.Text) < 0 Then intErrorNo = 1 : TextBox4.Focus() : Exit Function
         If Val(TextBox5.Text) < 0 Then intErrorNo = 1 : TextBox5.Focus() : Exit Function
         If Val(TextBox3.Text) < 150 Then intErrorNo = 1 : TextBox3.Focus() : Exit Function
-        If ComboBox3.SelectedIndex = -1 Then intErrorNo = 1 : ComboBox3.Focus() : Exit Function
-        If ComboBox10.SelectedIndex = -1 Then intErrorNo = 1 : ComboBox10.Focus() : Exit Function
-        If ComboBox4.SelectedIndex = -1 Then intErrorNo = 1 : ComboBox4.Focus() : Exit Function
+        If ComboBox3.SelectedIndex = -1 Then intErrorNo = 0 : ComboBox3.Focus() : Exit Function
+        If ComboBox10.SelectedIndex = -1 Then intErrorNo = 0 : ComboBox10.Focus() : Exit Function
+        If ComboBox4.SelectedIndex = -1 Then intErrorNo = 0 : ComboBox4.Focus() : Exit Function
         If Val(TextBox13.Text) < 9 Or Val(TextBox13.Text) > 12 Then intErrorNo = 2 : TextBox13.Focus() : Exit Function
         If Val(TextBox12.Text) < 7 Or Val(TextBox12.Text) > 15 Then intErrorNo = 4 : TextBox12.Focus() : Exit Function
         If Val(ComboBox11.Text) > 180 Or Val(ComboBox11.Text) < -180 Then intErrorNo = 3 : ComboBox11.Focus() : Exit Function
@@ -1083,8 +1088,9 @@ Public Class Form1
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim result As DialogResult
 
-        ' The list is cleared before the dialog opens, so cancelling leaves it empty.
+        ' The list and the combo are cleared before the dialog opens, so cancelling leaves them empty.
         Gloval.init()
+        ComboBox1.Items.Clear()
 
         With OpenFileDialog1
             .Title = "データ保存"
@@ -1125,6 +1131,7 @@ Public Class Form1
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
         Gloval.init()
+        ComboBox1.Items.Clear()
 
         Dim strReadBuf As String
         If Windows.Forms.Clipboard.ContainsText = True Then

@@ -17,6 +17,9 @@ Public Class BeamListTests
             Assert.Equal({"FG1", "G2", "B3"}, f.ComboBox1.Items.Cast(Of String))
             Assert.True(f.ComboBox1.Enabled)
             Assert.True(f.TextBox1.ReadOnly)
+            ' Cancelling the file dialog empties the combo with the list.
+            f.Button4.PerformClick()
+            Assert.Empty(f.ComboBox1.Items)
         End Using
     End Sub
 
@@ -58,6 +61,9 @@ Public Class BeamListTests
             f.ComboBox1.SelectedIndex = 1
             Assert.Equal("300", f.TextBox3.Text)
             Assert.Equal("700", f.TextBox6.Text)
+            Clipboard.Clear()
+            f.Button5.PerformClick()
+            Assert.Empty(f.ComboBox1.Items)
         End Using
     End Sub
 

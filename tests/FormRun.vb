@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Test helper: opens Form1 as the program does, from a new folder of its own that holds the files
-''' a test writes there, and answers every message box the form shows, keeping their texts.
+''' a test writes there, answers every message box the form shows, keeping their texts, and cancels its file dialog.
 ''' </summary>
 Public Class FormRun
     Implements IDisposable
@@ -58,6 +58,8 @@ Public Class FormRun
             If frmOpen.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmOpen))
                 frmOpen.DialogResult = Answer
+            ElseIf frmOpen.GetType().Name = "DialogForm" Then
+                frmOpen.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub

@@ -13,6 +13,15 @@ Public Class StartTests
             Assert.Equal("50+600+20", f.TextBox14.Text)
             Assert.Equal("-670(2330)", f.Label12.Text)
         End Using
+        ' A "cn0" line (text type 0) in jwc_temp.txt's default part.
+        Using run As New FormRun
+            run.WriteJwcTemp()
+            File.AppendAllText("jwc_temp.txt", "cn0" & vbCrLf)
+            run.WriteSetting()
+            Dim f As Form1 = run.Open()
+            Assert.True(f.Visible)
+            Assert.Equal("-670(2330)", f.Label12.Text)
+        End Using
     End Sub
 
     <Fact>
