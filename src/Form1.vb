@@ -122,37 +122,37 @@ Public Class Form1
                                     ' Three-character lines carry one setting character after the
                                     ' key, and Right takes that character. lc instead keeps
                                     ' everything after the key.
-                                    strGlay = VBStrings.Right(strReadBuf, 1)
+                                    strGlay = Strings.Right(strReadBuf, 1)
                                 Else
-                                    strDefGlay = VBStrings.Right(strReadBuf, 1) 'デフォルトレイヤグループ
+                                    strDefGlay = Strings.Right(strReadBuf, 1) 'デフォルトレイヤグループ
                                 End If
                             Case "ly"
                                 If blnMsWrite Then
-                                    strLay = VBStrings.Right(strReadBuf, 1)
+                                    strLay = Strings.Right(strReadBuf, 1)
                                 Else
-                                    strDefLay = VBStrings.Right(strReadBuf, 1) 'デフォルトレイヤ
+                                    strDefLay = Strings.Right(strReadBuf, 1) 'デフォルトレイヤ
                                 End If
                             Case "lc"
                                 If blnMsWrite Then
-                                    strLineColor = VBStrings.Mid(strReadBuf, 3)
+                                    strLineColor = Strings.Mid(strReadBuf, 3)
                                 Else
-                                    strDefLineColor = VBStrings.Mid(strReadBuf, 3) 'デフォルトペン色
+                                    strDefLineColor = Strings.Mid(strReadBuf, 3) 'デフォルトペン色
                                 End If
                             Case "lt"
                                 If blnMsWrite Then
-                                    strLineType = VBStrings.Right(strReadBuf, 1)
+                                    strLineType = Strings.Right(strReadBuf, 1)
                                 Else
-                                    strDefLineType = VBStrings.Right(strReadBuf, 1) 'デフォルト線種
+                                    strDefLineType = Strings.Right(strReadBuf, 1) 'デフォルト線種
                                 End If
                             Case "lw"
                                 If blnMsWrite Then
-                                    strLineWide = VBStrings.Right(strReadBuf, 1)
+                                    strLineWide = Strings.Right(strReadBuf, 1)
                                 Else
-                                    strDefLineWide = VBStrings.Right(strReadBuf, 1) 'デフォルトペン幅
+                                    strDefLineWide = Strings.Right(strReadBuf, 1) 'デフォルトペン幅
                                 End If
                             Case "cn" 'デフォルト文字種
                                 Dim strGetCn As String
-                                strGetCn = VBStrings.Mid(strReadBuf, 3)
+                                strGetCn = Strings.Mid(strReadBuf, 3)
                                 If strGetCn = "0" Then
                                     If blnMsWrite Then
                                         strMojiType = "0" 'hcw0をこのプログラムでは使わない
@@ -161,7 +161,7 @@ Public Class Form1
                                     End If
                                     cn0 = strReadBuf.Split(" "c)
                                     If blnMsWrite Then
-                                        strMojiType = VBStrings.Mid(strReadBuf, 3, 1)
+                                        strMojiType = Strings.Mid(strReadBuf, 3, 1)
                                     Else
                                         ' A three-character line is "cn0" alone: its split has no sizes.
                                         If UBound(cn0) >= 3 Then
@@ -170,17 +170,17 @@ Public Class Form1
                                             strHcd(0) = cn0(2)
                                             strHcc(0) = cn0(3)
                                         End If
-                                        strDefMojiType = VBStrings.Mid(strReadBuf, 3, 1)
+                                        strDefMojiType = Strings.Mid(strReadBuf, 3, 1)
                                     End If
                                 Else
                                     If blnMsWrite Then
-                                        strMojiType = VBStrings.Mid(strReadBuf, 3)
+                                        strMojiType = Strings.Mid(strReadBuf, 3)
                                     Else
-                                        strDefMojiType = VBStrings.Mid(strReadBuf, 3)
+                                        strDefMojiType = Strings.Mid(strReadBuf, 3)
                                     End If
                                 End If
                             Case "cc"
-                                strMojiKiten = VBStrings.Right(strReadBuf, 1)
+                                strMojiKiten = Strings.Right(strReadBuf, 1)
                             Case "ms"
                                 blnMsRead = True
                             Case Else
@@ -189,7 +189,7 @@ Public Class Form1
                     Case Else
                         Select Case CStr(strReadBuf.Substring(0, 3))
                             Case "hzs"
-                                strZumenSize = VBStrings.Mid(strReadBuf, 5)
+                                strZumenSize = Strings.Mid(strReadBuf, 5)
                             Case "hcw"
                                 ' Element 0 of each split hcw, hch and hcd array is the key token
                                 ' itself, so index n holds the value for text type n.
@@ -203,24 +203,24 @@ Public Class Form1
                             Case "hcc"
                                 strHcc = Split2.a(strReadBuf, " ") 'misc用文字ベクトル
                             Case "fil"
-                                strJwc_Temp_FileName = VBStrings.Mid(strReadBuf, 6)
+                                strJwc_Temp_FileName = Strings.Mid(strReadBuf, 6)
                             ' Font lines start with cn and a double quote, so the name begins at
                             ' the fourth character.
                             Case "cn" & Chr(34)
                                 If blnMsWrite Then
-                                    strFontName = VBStrings.Mid(strReadBuf, 4) 'ms,misc用フォント名
+                                    strFontName = Strings.Mid(strReadBuf, 4) 'ms,misc用フォント名
                                 Else
-                                    strDefFontName = VBStrings.Mid(strReadBuf, 4) 'フォント名
+                                    strDefFontName = Strings.Mid(strReadBuf, 4) 'フォント名
                                 End If
 
                             Case "lc1"
-                                strSolidColor = VBStrings.Mid(strReadBuf, 6)
+                                strSolidColor = Strings.Mid(strReadBuf, 6)
                             Case Else
                         End Select
 
                         ' This two-character dispatch runs for every line that reached the
                         ' three-character one above, so one line can match in both.
-                        Select Case VBStrings.Left(strReadBuf, 2)
+                        Select Case Strings.Left(strReadBuf, 2)
                             Case "hp"
                                 strHp1 = Split2.a(strReadBuf, " ")
                                 ' ReDim Preserve can only grow the last dimension, so the
@@ -235,7 +235,7 @@ Public Class Form1
                             Case "hn"
                                 strHani = strReadBuf.Split(" "c)
                             Case "hk"
-                                strZikuKaku = VBStrings.Mid(strReadBuf, 4)
+                                strZikuKaku = Strings.Mid(strReadBuf, 4)
                             Case "hs"
                                 strHs = strReadBuf.Split(" "c)
                             Case "ch"
@@ -259,7 +259,7 @@ Public Class Form1
                             Case Else
                         End Select
 
-                        Select Case VBStrings.Left(strReadBuf, 1)
+                        Select Case Strings.Left(strReadBuf, 1)
                             Case " "
                             Case Else
                         End Select
