@@ -105,18 +105,18 @@ Public Class Form1
                             Case Else
                         End Select
                     Case 2
-                        Select Case CStr(strReadBuf.Substring(0, 2))
+                        Select Case strReadBuf.Substring(0, 2)
                             Case "hq"
                             Case "pl"
                                 blnMiscWrite = True
                                 'pl(用紙サイズ ex.A3横)
                             Case "z1", "z2", "z3", "z4", "z5"
                                 ' A "z1" to "z5" line is kept whole as strZukeiType.
-                                strZukeiType = CStr(strReadBuf.Substring(0, 2))
+                                strZukeiType = strReadBuf.Substring(0, 2)
                             Case Else
                         End Select
                     Case 3
-                        Select Case CStr(strReadBuf.Substring(0, 2))
+                        Select Case strReadBuf.Substring(0, 2)
                             Case "lg"
                                 If blnMsWrite Then 'ms,miscのデータ(デフォルト)
                                     ' Three-character lines carry one setting character after the
@@ -187,7 +187,7 @@ Public Class Form1
                         End Select
 
                     Case Else
-                        Select Case CStr(strReadBuf.Substring(0, 3))
+                        Select Case strReadBuf.Substring(0, 3)
                             Case "hzs"
                                 strZumenSize = Strings.Mid(strReadBuf, 5)
                             Case "hcw"
