@@ -201,7 +201,7 @@ Public Class Form1
                             Case "hcd"
                                 strHcd = strReadBuf.Split(" "c)
                             Case "hcc"
-                                strHcc = Split2.a(strReadBuf, " ") 'misc用文字ベクトル
+                                strHcc = Split2.SplitNoEmpty(strReadBuf, " ") 'misc用文字ベクトル
                             Case "fil"
                                 strJwc_Temp_FileName = Strings.Mid(strReadBuf, 6)
                             ' Font lines start with cn and a double quote, so the name begins at
@@ -222,7 +222,7 @@ Public Class Form1
                         ' three-character one above, so one line can match in both.
                         Select Case Strings.Left(strReadBuf, 2)
                             Case "hp"
-                                strHp1 = Split2.a(strReadBuf, " ")
+                                strHp1 = Split2.SplitNoEmpty(strReadBuf, " ")
                                 ' ReDim Preserve can only grow the last dimension, so the
                                 ' coordinate goes in the first index and each hp line adds one
                                 ' column. Column 0 stays empty. Button1_Click reads only the last

@@ -3,7 +3,7 @@
 ''' empty: "hp1  5000  3000" gives {"hp1", "5000", "3000"}.
 ''' </summary>
 Module Split2
-    Public Function a(ByVal strString As String, ByVal strDelimiter As String) As String()
+    Public Function SplitNoEmpty(ByVal strString As String, ByVal strDelimiter As String) As String()
         Return strString.Split(New String() {strDelimiter}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 End Module

@@ -1,8 +1,8 @@
 Public Class ModuleTests
     <Fact>
     Public Sub Split2_CountsARunOfDelimitersAsOne()
-        Assert.Equal({"hp1", "5000", "3000"}, Split2.a("hp1  5000   3000", " "))
-        Assert.Equal({"hp1", "5000"}, Split2.a(" hp1 5000 ", " "))
+        Assert.Equal({"hp1", "5000", "3000"}, Split2.SplitNoEmpty("hp1  5000   3000", " "))
+        Assert.Equal({"hp1", "5000"}, Split2.SplitNoEmpty(" hp1 5000 ", " "))
     End Sub
 
     <Fact>
